@@ -20,6 +20,7 @@ Public Class StopPay
         txtCol3.Text = ""
         txtCol4.Text = ""
         List1.Items.Clear()
+        L1check.Items.Clear()
         HaveNotSave = False
         BeginCheck = False
         txtStationNo.Focus()
@@ -189,7 +190,7 @@ Public Class StopPay
 
     ''' <summary>
     ''' Offsets follow GroupALL's row layout: office at 3-9, account at 13-19, ID at 25-34, amount
-    ''' at 38-45. They line up only when the ID is exactly 10 characters.
+    ''' at 38-45. ChkFields keeps the ID at exactly 10 characters, so they line up.
     ''' </summary>
     Sub setLine(inLine As String)
         txtCol1.Text = Mid(inLine, 3, 7)
@@ -295,7 +296,7 @@ Public Class StopPay
                     ChkFields = False
                     Exit Function
                 End If
-                If isNotNumber(Mid(strValue, 2)) Then
+                If Mid(strValue, 2).Length <> 9 OrElse isNotNumber(Mid(strValue, 2)) Then
                     Mess.Items.Add("身分證號後九位必須為數字")
                     Mess.SelectedIndex = Mess.Items.Count - 1
                     txtCol3.Focus()
@@ -369,6 +370,7 @@ Public Class StopPay
                 If CDbl(strValue) < FTodate Then
                     Mess.Items.Add("轉存日期不得小於本日!!")
                     Mess.SelectedIndex = Mess.Items.Count - 1
+                    txtDate.Focus()
                     ChkFields = False
                     Exit Function
                 End If
