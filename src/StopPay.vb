@@ -491,6 +491,8 @@ Public Class StopPay
                     setLine(CStr(List1.Items(0)))
                 End If
             Catch ex As Exception
+                Mess.Items.Add(ex.Message)
+                Mess.SelectedIndex = Mess.Items.Count - 1
             End Try
         End If
 
@@ -541,7 +543,8 @@ Public Class StopPay
                 Mess.SelectedIndex = Mess.Items.Count - 1
             End If
         Catch ex As Exception
-
+            Mess.Items.Add(ex.Message)
+            Mess.SelectedIndex = Mess.Items.Count - 1
         End Try
     End Sub
 

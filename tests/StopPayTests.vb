@@ -132,6 +132,11 @@ Public Class StopPayTests
             AddRow(f, "A123456789", "1500")
             AddRow(f, "B123456789", "200")
             f.SaveFileDialog1.InitialDirectory = TempDir()
+            Directory.CreateDirectory(Path.Combine(f.SaveFileDialog1.InitialDirectory, "PRSB-STP"))
+            ClickThroughDialog(f, f.cmdCreate)
+            Assert.Contains("PRSB-STP", LastMess(f))
+            Assert.Equal(2, f.List1.Items.Count)
+            f.SaveFileDialog1.InitialDirectory = TempDir()
             ClickThroughDialog(f, f.cmdCreate)
             Dim lines = File.ReadAllLines(Path.Combine(f.SaveFileDialog1.InitialDirectory, "PRSB-STP"))
             Dim head As String = "034" & "1234569" & "      " & "12345678" & Today
