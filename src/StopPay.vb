@@ -513,11 +513,11 @@ Public Class StopPay
             MsgBox("尚未建立資料，無法儲存!!", MsgBoxStyle.OkOnly, Text)
             Exit Sub
         End If
-        Dim inSex As Integer
-        For inSex = 0 To List1.Items.Count - 1 Step 1
+        Dim iRow As Integer
+        For iRow = 0 To List1.Items.Count - 1 Step 1
             ' Each row is loaded into the fields so checkALL validates it. On failure that row
             ' stays shown with its message.
-            setLine(CStr(List1.Items(inSex)))
+            setLine(CStr(List1.Items(iRow)))
             If Not checkALL() Then
                 Exit Sub
             End If
@@ -528,10 +528,10 @@ Public Class StopPay
             If SaveFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 Dim fi As New System.IO.FileInfo(System.IO.Path.GetFullPath(SaveFileDialog1.FileName))
                 Dim MyFile As System.IO.StreamWriter = fi.CreateText()
-                For inSex = 0 To List1.Items.Count - 1 Step 1
+                For iRow = 0 To List1.Items.Count - 1 Step 1
                     ' Every line gets the header currently in the fields, followed by the row's
                     ' fields cut from its display string.
-                    MyFile.WriteLine(txtCode.Text & FixStr(txtStationNo.Text, 7) & "      " & FixStr(txtAccountNo.Text, 8) & FixStr(txtDate.Text, 7) & Mid(CStr(List1.Items(inSex)), 3, 7) & Mid(CStr(List1.Items(inSex)), 13, 7) & Mid(CStr(List1.Items(inSex)), 25, 10) & Mid(CStr(List1.Items(inSex)), 38, 8))
+                    MyFile.WriteLine(txtCode.Text & FixStr(txtStationNo.Text, 7) & "      " & FixStr(txtAccountNo.Text, 8) & FixStr(txtDate.Text, 7) & Mid(CStr(List1.Items(iRow)), 3, 7) & Mid(CStr(List1.Items(iRow)), 13, 7) & Mid(CStr(List1.Items(iRow)), 25, 10) & Mid(CStr(List1.Items(iRow)), 38, 8))
                 Next
                 MyFile.Close()
                 List1.Items.Clear()
