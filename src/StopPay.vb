@@ -142,11 +142,11 @@ Public Class StopPay
         If Not checkALL() Then Exit Sub
         Dim outLine As String
         outLine = GroupALL()
-        Dim ikls As Integer
+        Dim iRow As Integer
         ' L1check holds one key per List1 row at the same index. Every add, update, delete and
         ' load must change both lists together.
-        For ikls = 0 To L1check.Items.Count - 1 Step 1
-            If L1check.Items(ikls) = L1str Then
+        For iRow = 0 To L1check.Items.Count - 1 Step 1
+            If L1check.Items(iRow) = L1str Then
                 If MsgBox("本筆資料已存在，是否要確定新增?", MsgBoxStyle.YesNo, Text) = MsgBoxResult.No Then Exit Sub
             End If
         Next
@@ -168,12 +168,12 @@ Public Class StopPay
         If Not checkALL() Then Exit Sub
         Dim outLine As String
         outLine = GroupALL()
-        Dim ikls As Integer
-        For ikls = 0 To L1check.Items.Count - 1 Step 1
+        Dim iRow As Integer
+        For iRow = 0 To L1check.Items.Count - 1 Step 1
             ' The selected row is skipped so saving it unchanged is not reported as its own
             ' duplicate.
-            If ikls <> List1.SelectedIndex Then
-                If L1check.Items(ikls) = L1str Then
+            If iRow <> List1.SelectedIndex Then
+                If L1check.Items(iRow) = L1str Then
                     If MsgBox("本筆資料已存在(會有相同兩筆)，是否要確定修正?", MsgBoxStyle.YesNo, Text) = MsgBoxResult.No Then Exit Sub
                 End If
             End If
